@@ -1,0 +1,8 @@
+Imports System.ComponentModel
+Imports System.IO.Ports
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+End Class

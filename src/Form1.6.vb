@@ -360,7 +360,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' US and EU commands differ only in the final digit.
     ''' </summary>
-    Private Sub SendRptUS()
+    Private Sub SendRptUS() Handles US_HS.Click
 
         If msgSend("**4120079262000000") = True Then
 
@@ -375,7 +375,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub SendRptEU()
+    Private Sub SendRptEU() Handles EU_HS.Click
 
         If msgSend("**4120079262000001") = True Then
 

@@ -7,47 +7,38 @@ Partial Public Class Form1
     ''' <summary>
     ''' Sends data in the unit's frame, AA 55 11 08 14 LEN DATA SUM, SUM being the low byte of the
     ''' sum from 14 to the last DATA byte. Returns the DATA of the whole answer that starts at the
-    ''' first AA 55 received within about 1 s, and its byte after 55 in kind; Nothing on timeout or
-    ''' a bad sum, which is logged with sendCommandName.
+    ''' first AA 55 received within about 1 s, and its byte after 55 in kind; Nothing on timeout, a
+    ''' bad sum or a port error, each logged with sendCommandName.
     ''' </summary>
     Private Function frameSend(ByVal data() As Byte, Optional ByRef kind As Byte = 0) As Byte()
         Dim b() As Byte = New Byte() {&HAA, &H55, &H11, &H8, &H14, data.Length}.Concat(data).Concat(New Byte() {0}).ToArray
-        Dim sum As Integer = 0
-        For i As Integer = 4 To b.Length - 2
-            sum += b(i)
-        Next
-        b(b.Length - 1) = sum And &HFF
+        b(b.Length - 1) = b.Skip(4).Sum(Function(x) CInt(x)) And &HFF
         Dim rcv As New List(Of Byte)
+        Dim limit As Date = Date.Now.AddSeconds(1)
         Try
             F2.SerialPort1.DiscardInBuffer()
             F2.SerialPort1.Write(b, 0, b.Length)
+            Hex2Char(b, "T")
+            Do
+                Threading.Thread.Sleep(10)
+                SerialPort1_DataReceived()
+                rcv.AddRange(rcvData1)
+                For p As Integer = 0 To rcv.Count - 7
+                    If rcv(p) = &HAA And rcv(p + 1) = &H55 Then
+                        If rcv.Count < p + 7 + rcv(p + 5) Then Exit For
+                        If (rcv.Skip(p + 4).Take(2 + rcv(p + 5)).Sum(Function(x) CInt(x)) And &HFF) <> rcv(p + 6 + rcv(p + 5)) Then
+                            TextBox1.SelectedText = "NG  " & sendCommandName & "  sum error" & vbCrLf
+                            Return Nothing
+                        End If
+                        kind = rcv(p + 2)
+                        Return rcv.Skip(p + 6).Take(rcv(p + 5)).ToArray
+                    End If
+                Next
+            Loop While Date.Now < limit
+            TextBox1.SelectedText = "NG  " & sendCommandName & "  no answer" & vbCrLf
         Catch ex As Exception
             TextBox1.SelectedText = "NG  " & sendCommandName & "  " & ex.Message & vbCrLf
-            Return Nothing
         End Try
-        Hex2Char(b, "T")
-        Dim limit As Date = Date.Now.AddSeconds(1)
-        Do
-            Threading.Thread.Sleep(10)
-            SerialPort1_DataReceived()
-            rcv.AddRange(rcvData1)
-            For p As Integer = 0 To rcv.Count - 7
-                If rcv(p) = &HAA And rcv(p + 1) = &H55 Then
-                    If rcv.Count < p + 7 + rcv(p + 5) Then Exit For
-                    sum = 0
-                    For i As Integer = p + 4 To p + 5 + rcv(p + 5)
-                        sum += rcv(i)
-                    Next
-                    If (sum And &HFF) <> rcv(p + 6 + rcv(p + 5)) Then
-                        TextBox1.SelectedText = "NG  " & sendCommandName & "  sum error" & vbCrLf
-                        Return Nothing
-                    End If
-                    kind = rcv(p + 2)
-                    Return rcv.Skip(p + 6).Take(rcv(p + 5)).ToArray
-                End If
-            Next
-        Loop While Date.Now < limit
-        TextBox1.SelectedText = "NG  " & sendCommandName & "  no answer" & vbCrLf
         Return Nothing
     End Function
 

@@ -14,6 +14,7 @@ Public Class Bench
     Public Shared ReadOnly Data As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
     Public Const FwFile As String = "D160_HS_0.8.6.hex"
     Public Const NvFile As String = "D160_HS_NV_00.29_UART.bin"
+    Public Shared ReadOnly UnitNvFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "unit-nv.bin")
     Private Shared ReadOnly app As New ProgramThread
     Friend Shared ReadOnly Settings As QuattroWrite36.My.MySettings = QuattroWrite36.My.MySettings.Default
     Public Form As Form1
@@ -65,6 +66,7 @@ Public Class Bench
         If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Top) Then Environment.SetEnvironmentVariable("PATH", Top & "/stubs:" & Top & "/stubs/bin:" & Environment.GetEnvironmentVariable("PATH"))
         If Directory.Exists(Data) Then Directory.Delete(Data, True)
         Directory.CreateDirectory(Path.Combine(Data, "LOG"))
+        File.Delete(UnitNvFile)
         Directory.SetCurrentDirectory(Data)
         File.WriteAllText(FwFile, ":10000000000102030405060708090A0B0C0D0E0F78" & vbLf & ":00000001FF" & vbLf)
         File.WriteAllBytes(NvFile, Enumerable.Range(0, 4096).Select(Function(i) CByte(i * 7 And 255)).ToArray)
@@ -76,11 +78,11 @@ Public Class Bench
     End Sub
 
     ''' <summary>
-    ''' The unit stand-in, in boot mode, its NV memory in Data/unit-nv.bin.
+    ''' The unit stand-in, in boot mode, its NV memory in UnitNvFile.
     ''' </summary>
     Public Sub StartUnit(Optional ByVal args As String = "D160 HS 0.8.6")
-        unit = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM3 ""SYSTEM:mono " & Top & "/stubs/bin/Unit.exe unit-nv.bin " & args & """") With {.UseShellExecute = False})
-        Assert.True(SpinWait.SpinUntil(Function() File.Exists("unit-nv.bin") And File.Exists("COM3"), 10000))
+        unit = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM3 ""SYSTEM:mono " & Top & "/stubs/bin/Unit.exe " & UnitNvFile & " " & args & """") With {.UseShellExecute = False})
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists(UnitNvFile) And File.Exists("COM3"), 10000))
     End Sub
 
     Public Sub StopUnit()
@@ -109,6 +111,13 @@ Public Class Bench
 
     Public Sub Click(ByVal b As Button)
         Ui(Sub() b.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a check box as the mouse does: it toggles and raises Click.
+    ''' </summary>
+    Public Sub Click(ByVal c As CheckBox)
+        Ui(Sub() GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty}))
     End Sub
 
     ''' <summary>

@@ -13,7 +13,7 @@ Public Class UnitTests
 
     Private Shared Function Started() As Bench
         Dim b As New Bench
-        File.WriteAllBytes("unit-nv.bin", UnitNv)
+        File.WriteAllBytes(Bench.UnitNvFile, UnitNv)
         Bench.Settings.Eng = True
         b.StartUnit()
         b.Start()
@@ -43,7 +43,7 @@ Public Class UnitTests
             Dim expected As Byte() = File.ReadAllBytes(Bench.NvFile)
             Array.Copy(UnitNv, &H14, expected, &H14, &H4E - &H14)
             expected(&H28) = 0
-            Assert.Equal(expected, File.ReadAllBytes("unit-nv.bin"))
+            Assert.Equal(expected, File.ReadAllBytes(Bench.UnitNvFile))
             Assert.Equal(BitConverter.ToString(UnitNv, &H14, 5).Replace("-", ""), b.Ui(Function() b.Form.RfIdLabel.Text))
             Assert.Equal(2050, b.Ui(Function() b.Form.ProgressBar2.Value))
             Assert.Contains(" PASS  --- Reboot!! ", b.Log())
@@ -66,7 +66,7 @@ Public Class UnitTests
             Dim expected As Byte() = File.ReadAllBytes(Bench.NvFile)
             Array.Copy(New Byte() {0, 0, 0, 0, 7}, 0, expected, &H14, 5)
             expected(&H28) = 1
-            Assert.Equal(expected, File.ReadAllBytes("unit-nv.bin"))
+            Assert.Equal(expected, File.ReadAllBytes(Bench.UnitNvFile))
             ' An ID that is a multiple of 8 is skipped.
             Assert.Equal("0000000009", b.Ui(Function() b.Form.IdTextBox.Text))
             Assert.Equal("0000000009", Bench.Settings.startIPUI)
@@ -80,7 +80,7 @@ Public Class UnitTests
             File.Delete(Bench.NvFile)
             b.Click(b.Form.NvSendButton)
             Assert.Equal("NV File Not found", b.Ui(Function() b.Form.MessageLabel.Text))
-            Assert.Equal(UnitNv, File.ReadAllBytes("unit-nv.bin"))
+            Assert.Equal(UnitNv, File.ReadAllBytes(Bench.UnitNvFile))
         End Using
     End Sub
 

@@ -206,6 +206,15 @@ AAA:
 
     End Sub
 
+    ''' <summary>
+    ''' While the flash utility runs, ProgressBar1 steps up to its Maximum and ProgressBar2 follows at
+    ''' ten times it, the firmware's part of ProgressBar2 that the success path completes at 1050.
+    ''' </summary>
+    Private Sub ProgressTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgressTimer.Tick
+        ProgressBar1.PerformStep()
+        ProgressBar2.Value = ProgressBar1.Value * 10
+    End Sub
+
     Public Sub SerialPort1_DataReceived()
 
         Dim EventDeli = New AddDataDelegate(AddressOf AddData)

@@ -4,4 +4,6 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build -nologo -v q unit -o bin
+dotnet build -nologo -v q fl7 -o bin
+chmod +x bin/*.exe
 gcc -shared -fPIC -o bin/cable.so cable.c -ldl

@@ -81,8 +81,16 @@ Public Class Bench
     ''' The unit stand-in, in boot mode, its NV memory in UnitNvFile.
     ''' </summary>
     Public Sub StartUnit(Optional ByVal args As String = "D160 HS 0.8.6")
-        unit = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM3 ""SYSTEM:mono " & Top & "/stubs/bin/Unit.exe " & UnitNvFile & " " & args & """") With {.UseShellExecute = False})
-        Assert.True(SpinWait.SpinUntil(Function() File.Exists(UnitNvFile) And File.Exists("COM3"), 10000))
+        StartCable("mono " & Top & "/stubs/bin/Unit.exe " & UnitNvFile & " " & args)
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists(UnitNvFile), 10000))
+    End Sub
+
+    ''' <summary>
+    ''' The cable's pty with a program at its end: "sleep 600" is a unit that never answers.
+    ''' </summary>
+    Public Sub StartCable(ByVal peer As String)
+        unit = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM3 ""SYSTEM:" & peer & """") With {.UseShellExecute = False})
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists("COM3"), 10000))
     End Sub
 
     Public Sub StopUnit()

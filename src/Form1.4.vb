@@ -62,6 +62,7 @@ Partial Public Class Form1
                 debugA = 0
                 ProgressBar1.Value = 0
                 Timer2.Enabled = True
+                mainButton.Enabled = True
             Else
                 If F2.SerialPort1.IsOpen = True Then
                     F2.dtrOff()

@@ -225,7 +225,8 @@ AAA:
         Dim retID As Integer
 
         F2.SerialPort1.ReadTimeout = 1000
-        retID = F2.SerialPort1.Read(InByte, 0, BuffLen)
+        ' Mono's Read waits for data even when asked for none, so it runs only when some arrived.
+        If BuffLen > 0 Then retID = F2.SerialPort1.Read(InByte, 0, BuffLen)
         Invoke(EventDeli, New Object() {InByte})
 
     End Sub

@@ -516,6 +516,29 @@ Partial Public Class Form1
 
 
     ''' <summary>
+    ''' Waits for the unit as mainStart set up: Count02A counts the ticks in a row on which its boot
+    ''' byte 02 arrived, and on the second the firmware update starts, the Start button no longer
+    ''' cancelling.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+
+        Call SerialPort1_DataReceived()
+
+        If Array.IndexOf(rcvData1, CByte(2)) >= 0 Then
+            Count02A += 1
+        Else
+            Count02A = 0
+        End If
+
+        If Count02A >= 2 Then
+            Timer2.Enabled = False
+            ButtonEnb("DIS")
+            FwSend()
+        End If
+
+    End Sub
+
+    ''' <summary>
     ''' Polls on the UI thread by calling the receive routine directly. debugA counts ticks and
     ''' picks the marker layout.
     ''' </summary>

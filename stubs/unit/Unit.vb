@@ -43,7 +43,12 @@ Module Unit
         If Not IO.File.Exists(args(0)) Then IO.File.WriteAllBytes(args(0), Enumerable.Repeat(CByte(&HFF), 4096).ToArray)
         Dim bootByte As New Threading.Thread(Sub()
                                                  Do
-                                                     If boot Then Send({2})
+                                                     If boot Then
+                                                         SyncLock output
+                                                             output.WriteByte(2)
+                                                             output.Flush()
+                                                         End SyncLock
+                                                     End If
                                                      Threading.Thread.Sleep(100)
                                                  Loop
                                              End Sub)

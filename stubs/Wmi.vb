@@ -10,7 +10,7 @@ Public Module Wmi
     Public Class Service
         Public Function ExecQuery(ByVal query As String) As List(Of PnpEntity)
             Return System.IO.Directory.GetFileSystemEntries(".", "COM*").Select(Function(f) System.IO.Path.GetFileName(f)) _
-                .Where(Function(n) n Like "COM#*" AndAlso Not Mid(n, 4) Like "*[!0-9]*") _
+                .Where(Function(n) IsNumeric(Mid(n, 4))) _
                 .Select(Function(n) New PnpEntity With {.Name = "Serial port (" & n & ")"}).ToList
         End Function
     End Class

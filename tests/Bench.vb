@@ -78,6 +78,19 @@ Public Class Bench
     End Sub
 
     ''' <summary>
+    ''' A bench with the unit, whose NV memory is unitNv when given, and the program started in the
+    ''' engineering layout.
+    ''' </summary>
+    Public Shared Function Engineering(Optional ByVal unitNv As Byte() = Nothing) As Bench
+        Dim b As New Bench
+        If unitNv IsNot Nothing Then File.WriteAllBytes(UnitNvFile, unitNv)
+        Settings.Eng = True
+        b.StartUnit()
+        b.Start()
+        Return b
+    End Function
+
+    ''' <summary>
     ''' The unit stand-in, in boot mode, its NV memory in UnitNvFile.
     ''' </summary>
     Public Sub StartUnit(Optional ByVal args As String = "D160 HS 0.8.6")

@@ -6,17 +6,9 @@ Imports QuattroWrite36
 ''' </summary>
 Public Class FirmwareTests
 
-    Private Shared Function Started() As Bench
-        Dim b As New Bench
-        Bench.Settings.Eng = True
-        b.StartUnit()
-        b.Start()
-        Return b
-    End Function
-
     <Fact>
     Public Sub FwWritesTheFirmwareOnly()
-        Using b = Started()
+        Using b = Bench.Engineering()
             b.Click(b.Form.FwSendButton)
             b.WaitFor(Function() b.Form.mainButton.Text = "NEXT")
             Dim log As String = b.Log()
@@ -31,7 +23,7 @@ Public Class FirmwareTests
 
     <Fact>
     Public Sub FwFailsOnABadRecord()
-        Using b = Started()
+        Using b = Bench.Engineering()
             File.AppendAllText(Bench.FwFile, ":0400000011223344FF" & vbLf)
             b.Click(b.Form.FwSendButton)
             b.WaitFor(Function() b.Form.mainButton.Text = "NEXT")
@@ -43,7 +35,7 @@ Public Class FirmwareTests
 
     <Fact>
     Public Sub StartWithoutAutoDetectionWritesTheFirmwareThenTheNv()
-        Using b = Started()
+        Using b = Bench.Engineering()
             b.Click(b.Form.AutoDetCheck)
             b.Click(b.Form.mainButton)
             b.WaitFor(Function() b.Form.mainButton.Text = "NEXT")
@@ -70,7 +62,7 @@ Public Class FirmwareTests
 
     <Fact>
     Public Sub FwReadDumpsTheRangeOfTheLog()
-        Using b = Started()
+        Using b = Bench.Engineering()
             File.AppendAllText(Bench.FwFile, ":02000004006F8B" & vbLf & ":040000001122334452" & vbLf)
             b.Click(b.Form.FwSendButton)
             b.WaitFor(Function() b.Form.mainButton.Text = "NEXT")

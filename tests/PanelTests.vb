@@ -6,17 +6,9 @@ Imports QuattroWrite36
 ''' </summary>
 Public Class PanelTests
 
-    Private Shared Function Started() As Bench
-        Dim b As New Bench
-        Bench.Settings.Eng = True
-        b.StartUnit()
-        b.Start()
-        Return b
-    End Function
-
     <Fact>
     Public Sub PortScanFindsTheCableAgain()
-        Using b = Started()
+        Using b = Bench.Engineering()
             b.Ui(Sub() b.Form.SerCom.SelectedIndex = 0)
             Assert.False(b.Ui(Function() b.Form.RadioButton1.Checked))
             b.Click(b.Form.PortCheckButton)
@@ -29,7 +21,7 @@ Public Class PanelTests
 
     <Fact>
     Public Sub ModemLineButtonsShowTheCablesLoopBack()
-        Using b = Started()
+        Using b = Bench.Engineering()
             b.Click(b.Form.DtrButton)
             Assert.Equal({"DTR ON", "Dsr True", "Cts False"}, b.Ui(Function() {b.Form.DtrButton.Text, b.Form.DsrButton.Text, b.Form.CtsButton.Text}))
             b.Click(b.Form.RtsButton)
@@ -43,7 +35,7 @@ Public Class PanelTests
 
     <Fact>
     Public Sub ChangingTheSpeedOrPortReopensThePort()
-        Using b = Started()
+        Using b = Bench.Engineering()
             Assert.Equal("DTR Close", b.Ui(Function() b.Form.DtrButton.Text))
             b.Ui(Sub() b.Form.SerSpd.SelectedIndex = 6)
             Assert.Equal({"DTR OFF", "RTS OFF"}, b.Ui(Function() {b.Form.DtrButton.Text, b.Form.RtsButton.Text}))
@@ -56,7 +48,7 @@ Public Class PanelTests
 
     <Fact>
     Public Sub FileListsShowTheDataFolderFilteredByDevice()
-        Using b = Started()
+        Using b = Bench.Engineering()
             For Each name In {"D160_RP_1.hex", "D160_BS_1.hex", "notes.txt", "D160_HS_NV_01_UART.bin", "D100_RP_NV.bin"}
                 File.WriteAllText(name, "")
             Next
@@ -82,7 +74,7 @@ Public Class PanelTests
 
     <Fact>
     Public Sub DeviceRadiosSetTheFlashParameters()
-        Using b = Started()
+        Using b = Bench.Engineering()
             Dim flash As Func(Of String) = Function() String.Join(" ", b.Form.Target.Text, b.Form.UpdateSector.SelectedIndex, b.Form.NVSTAT.Text, b.Form.NVBNUM.Text, b.Form.NV2_STAT.Text, b.Form.NV2_BNUM.Text, b.Form.ProgressTimer.Interval)
             Assert.Equal("SC14480 1     510", b.Ui(flash))
             b.Ui(Sub() b.Form.RptRadio.Checked = True)
@@ -104,7 +96,7 @@ Public Class PanelTests
 
     <Fact>
     Public Sub LogRadiosFillTheDumpRange()
-        Using b = Started()
+        Using b = Bench.Engineering()
             Dim range As Func(Of String) = Function() String.Join(" ", b.Form.DumpName.Text, b.Form.StaAdr.Text, b.Form.EndAdr.Text)
             Assert.Equal("BootLog.txt 6F0000 2000", b.Ui(range))
             b.Ui(Sub() b.Form.Log2.Checked = True)
@@ -116,7 +108,7 @@ Public Class PanelTests
 
     <Fact>
     Public Sub FwOnlyAndIncrementFollowTheOperator()
-        Using b = Started()
+        Using b = Bench.Engineering()
             b.Click(b.Form.FwOnlyCheck)
             Assert.True(Bench.Settings.FwOnly)
             Assert.False(b.Ui(Function() b.Form.NvFileName.Visible))

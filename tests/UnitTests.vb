@@ -11,18 +11,9 @@ Public Class UnitTests
     ''' </summary>
     Private Shared ReadOnly UnitNv As Byte() = Enumerable.Range(0, 4096).Select(Function(i) CByte((i * 13 + 5) And 255)).ToArray
 
-    Private Shared Function Started() As Bench
-        Dim b As New Bench
-        File.WriteAllBytes(Bench.UnitNvFile, UnitNv)
-        Bench.Settings.Eng = True
-        b.StartUnit()
-        b.Start()
-        Return b
-    End Function
-
     <Fact>
     Public Sub VersionShowsWhatTheUnitAnswers()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             b.Click(b.Form.Button1)
             Assert.Equal("D160", b.Ui(Function() b.Form.orgMdlTextBox.Text))
             Assert.Equal("HS", b.Ui(Function() b.Form.orgTypTextBox.Text))
@@ -35,7 +26,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub NvSendKeepsTheUnitsAdjustmentRegistrationAndId()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             b.Ui(Sub() b.Form.Nation1.Checked = True)
             b.Click(b.Form.NvSendButton)
             Assert.Equal("Update complete", b.Ui(Function() b.Form.MessageLabel.Text))
@@ -53,7 +44,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub NvSendClearsAndWritesTheIdAndStepsIt()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             b.Ui(Sub()
                      b.Form.AdjCheckBox.Checked = True
                      b.Form.RegCheckBox.Checked = True
@@ -76,7 +67,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub NvSendWithoutTheNvFileSaysSo()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             File.Delete(Bench.NvFile)
             b.Click(b.Form.NvSendButton)
             Assert.Equal("NV File Not found", b.Ui(Function() b.Form.MessageLabel.Text))
@@ -86,7 +77,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub NvSendFailsAfterTheResendsWhenTheUnitRefusesABlock()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             ' The unit's memory ends at 4096 bytes, so it refuses the blocks beyond.
             File.WriteAllBytes(Bench.NvFile, New Byte(8191) {})
             b.Click(b.Form.NvSendButton)
@@ -101,7 +92,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub NvReadShowsTheUnitsRows()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             b.Click(b.Form.NvReadButton)
             Dim rows As String = b.Ui(Function() b.Form.rdNvData.Text)
             For row = 0 To 3
@@ -114,7 +105,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub TestModesEnableTheirButtonsOnceAccepted()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             b.Click(b.Form.TxDevTest)
             Assert.True(b.Ui(Function() b.Form.TxDevCh.Enabled And b.Form.TxDevData.Enabled And b.Form.TxDevSlot.Enabled And b.Form.TxDevAnt.Enabled))
             For Each button In {b.Form.TxDevCh, b.Form.TxDevSlot, b.Form.TxDevAnt, b.Form.TxDevData}
@@ -134,7 +125,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub TestModeRefusedLeavesItsButtonsDisabled()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             ' Version leaves the speed that the test modes use, so the port is not opened again.
             b.Click(b.Form.Button1)
             b.StopUnit()
@@ -148,7 +139,7 @@ Public Class UnitTests
 
     <Fact>
     Public Sub UsAndEuSendTheirRepeaterCommands()
-        Using b = Started()
+        Using b = Bench.Engineering(UnitNv)
             b.Click(b.Form.US_HS)
             b.Click(b.Form.EU_HS)
             For Each repeaterCommand In {"**4120079262000000", "**4120079262000001"}

@@ -185,6 +185,7 @@ Partial Public Class Form1
     Private Sub NvSendButton_Click(sender As System.Object, e As System.EventArgs) Handles NvSendButton.Click
         State = "NvWrite"
         DispClear()
+        ProgressBar2.Maximum = 2050
         NvWrite()
     End Sub
     Private Sub ReadNV_Click(sender As System.Object, e As System.EventArgs) Handles NvReadButton.Click
@@ -205,7 +206,7 @@ Partial Public Class Form1
         Tbr6Slot.Enabled = False
         Tbr6Ant.Enabled = False
     End Sub
-    Private Sub Send9999()
+    Private Function Send9999() As Boolean
         DialComInit()
         ' This overrides whatever index the caller selected, so *9999 is always sent at index 3.
         SerSpd.SelectedIndex = 3
@@ -217,18 +218,20 @@ Partial Public Class Form1
             MessageLabel.Font = New System.Drawing.Font("Arial", 10)
             MessageLabel.ForeColor = System.Drawing.Color.Red
             MessageLabel.Text = "Update failed"
-            Exit Sub
+            Return False
         End If
-    End Sub
-    Private Sub Send9001()
+        Return True
+    End Function
+    Private Function Send9001() As Boolean
         If msgSend("*9001") Then
             TextBox1.SelectedText = "PASS  Command Read *9001" & vbCrLf
             TextBox1.SelectedText = vbCrLf
         Else
             TextBox1.SelectedText = "NG  *9001  " + vbCrLf
-            Exit Sub
+            Return False
         End If
-    End Sub
+        Return True
+    End Function
     Private Sub DialComRead()
         MessageLabel.Font = New System.Drawing.Font("Arial", 10)
         MessageLabel.ForeColor = System.Drawing.Color.FromKnownColor(KnownColor.WindowText)
@@ -343,10 +346,10 @@ Partial Public Class Form1
         MessageLabel.Refresh()
         SerSpd.SelectedIndex = 6 '' CommandMode with FastSPD
         sendCommandName = "*9999"
-        Send9999()
+        If Not Send9999() Then GoTo NvFailed
         '''' 9001 command and Baud rate change
         sendCommandName = "*9001"
-        Send9001()
+        If Not Send9001() Then GoTo NvFailed
         ' Send9999 left index 3 selected, so *9999 and *9001 both went out at that setting. Switch
         ' back to 6 before the data commands.
         SerSpd.SelectedIndex = 6
@@ -357,7 +360,7 @@ Partial Public Class Form1
             TextBox1.SelectedText = vbCrLf
         Else
             TextBox1.SelectedText = "NG  *** Ver  " + vbCrLf
-            Exit Sub
+            GoTo NvFailed
         End If
         sendCommandName = "Read ADJ"
         If commSend(nvADJ) Then
@@ -365,7 +368,7 @@ Partial Public Class Form1
             TextBox1.SelectedText = vbCrLf
         Else
             TextBox1.SelectedText = "NG  *** ADJ  " + vbCrLf
-            Exit Sub
+            GoTo NvFailed
         End If
         sendCommandName = "Regist"
         If commSend(nvREG) Then
@@ -373,7 +376,7 @@ Partial Public Class Form1
             TextBox1.SelectedText = vbCrLf
         Else
             TextBox1.SelectedText = "NG  *** REGIST  " + vbCrLf
-            Exit Sub
+            GoTo NvFailed
         End If
         sendCommandName = "ID"
         If commSend(nvID) Then
@@ -381,7 +384,7 @@ Partial Public Class Form1
             TextBox1.SelectedText = vbCrLf
         Else
             TextBox1.SelectedText = "NG  *** ID  " + vbCrLf
-            Exit Sub
+            GoTo NvFailed
         End If
 
         'to change NV09 value by the selected nation
@@ -475,6 +478,21 @@ Partial Public Class Form1
         Else
             IdCheckBox.Checked = False
         End If
+        AdjCheckBox.Checked = False
+        mainButton.Font = New System.Drawing.Font("Arial", 30)
+        mainButton.Text = "NEXT"
+        State = "Next"
+        ButtonEnb("ENB")
+        SerPrtOpen()
+        F2.dtrOff()
+        F2.rtsOff()
+        Exit Sub
+
+' A failed handshake or read ends the run as a failed block write does.
+NvFailed:
+        MessageLabel.Font = New System.Drawing.Font("Arial", 18)
+        MessageLabel.ForeColor = System.Drawing.Color.Red
+        MessageLabel.Text = "Update failed"
         AdjCheckBox.Checked = False
         mainButton.Font = New System.Drawing.Font("Arial", 30)
         mainButton.Text = "NEXT"

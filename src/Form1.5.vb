@@ -94,6 +94,7 @@ Partial Public Class Form1
             TextBox1.SelectedText = "書き込みエラー:" & e.Error.Message & vbCrLf
             MessageLabel.Text = "Update failed"
             MessageLabel.Refresh()
+            ProgressTimer.Enabled = False
             GoTo AAA
         End If
 

@@ -368,7 +368,7 @@ Partial Public Class Form1
 
         Else
 
-            TextBox1.SelectedText = " PASS  --- Repeater US " + vbCrLf
+            TextBox1.SelectedText = " NG  --- Repeater US " + vbCrLf
 
         End If
 
@@ -383,7 +383,7 @@ Partial Public Class Form1
 
         Else
 
-            TextBox1.SelectedText = " PASS  --- Repeater EU " + vbCrLf
+            TextBox1.SelectedText = " NG  --- Repeater EU " + vbCrLf
 
         End If
 
@@ -398,7 +398,7 @@ Partial Public Class Form1
 
         Else
 
-            TextBox1.SelectedText = " PASS  --- Repeater ALL Clear " + vbCrLf
+            TextBox1.SelectedText = " NG  --- Repeater ALL Clear " + vbCrLf
 
         End If
 
@@ -597,8 +597,8 @@ Partial Public Class Form1
 
         End Try
 
-        If Len(TextBox1.SelectedText) > 100000 Then
-            TextBox1.SelectedText = ""
+        If Len(TextBox1.Text) > 100000 Then
+            TextBox1.Text = ""
         End If
 
     End Sub

@@ -26,6 +26,22 @@ Public Class StartButtonTests
     End Sub
 
     <Fact>
+    Public Sub StartEndsAtNextWhenTheUnitRefusesARead()
+        Using b As New Bench
+            ' A unit whose NV memory ends at 40h refuses the registration read.
+            File.WriteAllBytes(Bench.UnitNvFile, New Byte(63) {})
+            b.StartUnit()
+            b.Start()
+            b.Click(b.Form.mainButton)
+            b.WaitFor(Function() b.Form.mainButton.Text = "NEXT" And b.Form.mainButton.Enabled)
+            Assert.Equal("Update failed", b.Ui(Function() b.Form.MessageLabel.Text))
+            Assert.Contains("NG  *** REGIST", b.Log())
+            b.Click(b.Form.mainButton)
+            Assert.Equal("Start", b.Ui(Function() b.Form.mainButton.Text))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StartWaitsForTheBootByteUntilPressedAgain()
         Using b As New Bench
             b.StartCable("sleep 600")

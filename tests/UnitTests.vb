@@ -43,6 +43,19 @@ Public Class UnitTests
     End Sub
 
     <Fact>
+    Public Sub NvSendAfterAFirmwareOnlyStartFillsTheWholeBar()
+        Using b = Bench.Engineering(UnitNv)
+            b.Click(b.Form.FwOnlyCheck)
+            b.Click(b.Form.mainButton)
+            b.WaitFor(Function() b.Form.mainButton.Text = "NEXT")
+            b.Click(b.Form.FwOnlyCheck)
+            b.Click(b.Form.NvSendButton)
+            Assert.Equal("Update complete", b.Ui(Function() b.Form.MessageLabel.Text))
+            Assert.Equal(2050, b.Ui(Function() b.Form.ProgressBar2.Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NvSendClearsAndWritesTheIdAndStepsIt()
         Using b = Bench.Engineering(UnitNv)
             b.Ui(Sub()

@@ -438,18 +438,7 @@ Partial Public Class Form1
                 ' is reopened with DTR and RTS low, the same end state as a successful run.
                 If ResendCount > 3 Then
                     TextBox1.SelectedText = "NG  *** Write NV  " + vbCrLf
-                    MessageLabel.Font = New System.Drawing.Font("Arial", 18)
-                    MessageLabel.ForeColor = System.Drawing.Color.Red
-                    MessageLabel.Text = "Update failed"
-                    AdjCheckBox.Checked = False
-                    mainButton.Font = New System.Drawing.Font("Arial", 30)
-                    mainButton.Text = "NEXT"
-                    State = "Next"
-                    ButtonEnb("ENB")
-                    SerPrtOpen()
-                    F2.dtrOff()
-                    F2.rtsOff()
-                    Exit Sub
+                    GoTo NvFailed
                 Else
 
                     ResendCount = ResendCount + 1
@@ -488,7 +477,7 @@ Partial Public Class Form1
         F2.rtsOff()
         Exit Sub
 
-' A failed handshake or read ends the run as a failed block write does.
+' A failed handshake, read or block write ends the run here.
 NvFailed:
         MessageLabel.Font = New System.Drawing.Font("Arial", 18)
         MessageLabel.ForeColor = System.Drawing.Color.Red

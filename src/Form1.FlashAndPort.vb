@@ -216,7 +216,7 @@ AAA:
         ProgressBar2.Value = ProgressBar1.Value * 10
     End Sub
 
-    Public Sub SerialPort1_DataReceived()
+    Public Sub ReadReceivedData()
 
         Dim EventDeli = New AddDataDelegate(AddressOf AddData)
 
@@ -536,28 +536,25 @@ AAA:
 
     End Sub
 
-    ''' <summary>
-    ''' Runs on double-click, not on text change.
-    ''' </summary>
-    Private Sub rdNvData_TextChanged(sender As System.Object, e As System.EventArgs) Handles rdNvData.DoubleClick
+    Private Sub rdNvData_DoubleClick(sender As System.Object, e As System.EventArgs) Handles rdNvData.DoubleClick
         rdNvData.Clear()
     End Sub
 
     ''' <summary>
     ''' Handles Click, so only user clicks are saved to My.Settings.
     ''' </summary>
-    Private Sub FwOnlyCheck_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FwOnlyCheck.Click
+    Private Sub FwOnlyCheck_Click(sender As System.Object, e As System.EventArgs) Handles FwOnlyCheck.Click
         My.Settings.FwOnly = FwOnlyCheck.Checked
     End Sub
 
-    Private Sub AutoDetCheck_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles AutoDetCheck.Click
+    Private Sub AutoDetCheck_Click(sender As System.Object, e As System.EventArgs) Handles AutoDetCheck.Click
         My.Settings.AutoDet = AutoDetCheck.Checked
     End Sub
 
     ''' <summary>
     ''' IdCheckBox always follows IncrCheckBox.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles IncrCheckBox.CheckedChanged
+    Private Sub IncrCheckBox_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles IncrCheckBox.CheckedChanged
 
         If IncrCheckBox.Checked = True Then
             IdCheckBox.Checked = True

@@ -178,7 +178,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Firmware-only hides the NV file name input. Clearing it shows the input again.
     ''' </summary>
-    Private Sub FwOnlyCheck_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FwOnlyCheck.CheckedChanged
+    Private Sub FwOnlyCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FwOnlyCheck.CheckedChanged
         If FwOnlyCheck.Checked = True Then
             Label6.Visible = False
             NvFileName.Visible = False
@@ -418,7 +418,7 @@ Partial Public Class Form1
         TxDevAntCng()
     End Sub
 
-    Private Sub TxDevSlot1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxDevSlot.Click
+    Private Sub TxDevSlot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxDevSlot.Click
         TxDevSlotCng()
     End Sub
 
@@ -479,7 +479,7 @@ Partial Public Class Form1
     ''' the fields keep their text. The addresses are hexadecimal text with no prefix, as "6F0000"
     ''' shows.
     ''' </summary>
-    Private Sub Log2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Log3.CheckedChanged, Log2.CheckedChanged, Log1.CheckedChanged
+    Private Sub Log_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Log3.CheckedChanged, Log2.CheckedChanged, Log1.CheckedChanged
         If Log1.Checked = True Then
             DumpName.Text = "BootLog.txt"
             StaAdr.Text = "6F0000"
@@ -499,7 +499,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' The timer polls only while auto-detect is off. Turning auto-detect on stops polling.
     ''' </summary>
-    Private Sub AutoDetCheck_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoDetCheck.CheckedChanged
+    Private Sub AutoDetCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoDetCheck.CheckedChanged
 
 
         If AutoDetCheck.Checked = False Then
@@ -522,7 +522,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
 
-        Call SerialPort1_DataReceived()
+        Call ReadReceivedData()
 
         If Array.IndexOf(rcvData1, CByte(2)) >= 0 Then
             Count02A += 1
@@ -546,7 +546,7 @@ Partial Public Class Form1
 
         debugA += 1
 
-        Call SerialPort1_DataReceived()
+        Call ReadReceivedData()
 
 
         Try

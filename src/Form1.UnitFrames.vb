@@ -21,7 +21,7 @@ Partial Public Class Form1
             Hex2Char(b, "T")
             Do
                 Threading.Thread.Sleep(10)
-                SerialPort1_DataReceived()
+                ReadReceivedData()
                 rcv.AddRange(rcvData1)
                 For p As Integer = 0 To rcv.Count - 7
                     If rcv(p) = &HAA And rcv(p + 1) = &H55 Then

@@ -188,7 +188,7 @@ Partial Public Class Form1
         ProgressBar2.Maximum = 2050
         NvWrite()
     End Sub
-    Private Sub ReadNV_Click(sender As System.Object, e As System.EventArgs) Handles NvReadButton.Click
+    Private Sub NvReadButton_Click(sender As System.Object, e As System.EventArgs) Handles NvReadButton.Click
         DispClear()
         USEU.Text = ""
         NvRead()

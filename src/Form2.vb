@@ -522,7 +522,7 @@ Public Class Form2
     ''' This is a one-shot timer: 1000 ms after DataSend1 it hands reading to Form1 and then stops.
     ''' </summary>
     Public Sub Timer2_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer2.Tick
-        F1.SerialPort1_DataReceived()
+        F1.ReadReceivedData()
         Timer2.Enabled = False
     End Sub
 

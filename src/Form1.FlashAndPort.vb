@@ -9,17 +9,12 @@ Partial Public Class Form1
 
         ' Fields such as FLexe and FwFile are used as indexes into this array, so each must hold
         ' the position of its value in the array passed to RunWorkerAsync.
-        Dim XyN As Array
-        XyN = e.Argument
+        Dim args As Array
+        args = e.Argument
 
         Dim myProcessStartInfo As New System.Diagnostics.ProcessStartInfo
 
-        Dim W1 As StreamWriter
-
-        For i As Object = 0 To UBound(XyN)
-        Next
-
-        Dim DataLogName = "Write.Log"
+        Dim dataLog As StreamWriter
 
         ' The command runs through the command interpreter with /c, so the line is parsed by cmd
         ' and the shell exits when the flash program ends.
@@ -39,32 +34,32 @@ Partial Public Class Form1
         ' Both branches pass the same port, target, baud and register options; only /I= (write
         ' FwFile) and /READ=( ) (read into FwFile) differ.
         If FlWriteMode = True Then
-            myProcessStartInfo.Arguments = "/c " & XyN(FLexe) & " /I=" & XyN(FwFile) & " /C=" & XyN(SerComSel) & " " & XyN(XtalText) & " /T=" & XyN(TargetSel) & " /B=" & XyN(BaudrateText) & " /US=" & XyN(UpdateSect) & " " & XyN(NVSTATText) & " " & XyN(NVBNUMText) & " " & XyN(NV2_STATText) & " " & XyN(NV2_BNUMText) & " " & XyN(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & XyN(FL7OpText)
+            myProcessStartInfo.Arguments = "/c " & args(FLexe) & " /I=" & args(FwFile) & " /C=" & args(SerComSel) & " " & args(XtalText) & " /T=" & args(TargetSel) & " /B=" & args(BaudrateText) & " /US=" & args(UpdateSect) & " " & args(NVSTATText) & " " & args(NVBNUMText) & " " & args(NV2_STATText) & " " & args(NV2_BNUMText) & " " & args(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & args(FL7OpText)
 
         Else
-            myProcessStartInfo.Arguments = "/c " & XyN(FLexe) & " /READ=(" & XyN(FwFile) & ")" & " /C=" & XyN(SerComSel) & " " & XyN(XtalText) & " /T=" & XyN(TargetSel) & " /B=" & XyN(BaudrateText) & " /US=" & XyN(UpdateSect) & " " & XyN(NVSTATText) & " " & XyN(NVBNUMText) & " " & XyN(NV2_STATText) & " " & XyN(NV2_BNUMText) & " " & XyN(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & XyN(FL7OpText)
+            myProcessStartInfo.Arguments = "/c " & args(FLexe) & " /READ=(" & args(FwFile) & ")" & " /C=" & args(SerComSel) & " " & args(XtalText) & " /T=" & args(TargetSel) & " /B=" & args(BaudrateText) & " /US=" & args(UpdateSect) & " " & args(NVSTATText) & " " & args(NVBNUMText) & " " & args(NV2_STATText) & " " & args(NV2_BNUMText) & " " & args(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & args(FL7OpText)
         End If
 
-        Dim MyProc1 = Process.Start(myProcessStartInfo)
+        Dim flashProcess = Process.Start(myProcessStartInfo)
 
         ' orgFolder is joined without a separator, so it must end in a backslash, and the LOG
         ' folder must already exist. The log is appended to.
-        W1 = New StreamWriter(orgFolder & "LOG\DATA2.log", True, System.Text.Encoding.Default)
-        W1.Write(vbCrLf)
-        W1.WriteLine("###   FL7 results   " & F2.SerialPort1.BaudRate)
-        W1.WriteLine(Date.Now)
+        dataLog = New StreamWriter(orgFolder & "LOG\DATA2.log", True, System.Text.Encoding.Default)
+        dataLog.Write(vbCrLf)
+        dataLog.WriteLine("###   FL7 results   " & F2.SerialPort1.BaudRate)
+        dataLog.WriteLine(Date.Now)
         ' ReadToEnd blocks until the child closes its output, so the two timestamps bracket the
         ' run. Output is drained before WaitForExit so the child cannot stall on a full pipe.
-        Dim OPdata As String = MyProc1.StandardOutput.ReadToEnd()
-        W1.WriteLine("###   FL7 results Read End   " & F2.SerialPort1.BaudRate)
-        W1.WriteLine(Date.Now)
-        W1.Close()
+        Dim output As String = flashProcess.StandardOutput.ReadToEnd()
+        dataLog.WriteLine("###   FL7 results Read End   " & F2.SerialPort1.BaudRate)
+        dataLog.WriteLine(Date.Now)
+        dataLog.Close()
 
         ' The whole console text becomes the result, and the completion handler decides success by
         ' searching it.
-        e.Result = OPdata
+        e.Result = output
 
-        MyProc1.WaitForExit()
+        flashProcess.WaitForExit()
 
     End Sub
 
@@ -76,13 +71,13 @@ Partial Public Class Form1
         ) Handles BackgroundWorker1.RunWorkerCompleted
 
 
-        Dim W1 As StreamWriter
-        W1 = New StreamWriter(orgFolder & "LOG\DATA2.log", True, System.Text.Encoding.Default)
-        W1.Write(vbCrLf)
-        W1.WriteLine("###   BackgroundWorker1.RunWorkerCompleted   " & F2.SerialPort1.BaudRate)
-        W1.WriteLine(Date.Now)
-        W1.Write(vbCrLf)
-        W1.Close()
+        Dim dataLog As StreamWriter
+        dataLog = New StreamWriter(orgFolder & "LOG\DATA2.log", True, System.Text.Encoding.Default)
+        dataLog.Write(vbCrLf)
+        dataLog.WriteLine("###   BackgroundWorker1.RunWorkerCompleted   " & F2.SerialPort1.BaudRate)
+        dataLog.WriteLine(Date.Now)
+        dataLog.Write(vbCrLf)
+        dataLog.Close()
 
         Dim n As Integer = 0
 
@@ -95,19 +90,18 @@ Partial Public Class Form1
             MessageLabel.Text = "Update failed"
             MessageLabel.Refresh()
             ProgressTimer.Enabled = False
-            GoTo AAA
+            GoTo ShowNext
         End If
 
-        Dim RV As Object
-        RV = e.Result.ToString
+        Dim result As String = e.Result.ToString
 
-        rdNvData.SelectedText = RV
+        rdNvData.SelectedText = result
 
         ' Success is only this substring, matched case-insensitively. Empty or any other output
         ' counts as failure.
-        If InStr(1, RV, "ERROR CODE : 0000  Success", vbTextCompare) > 0 Then
+        If InStr(1, result, "ERROR CODE : 0000  Success", vbTextCompare) > 0 Then
 
-            TextBox1.SelectedText = RV & vbCrLf
+            TextBox1.SelectedText = result & vbCrLf
             ProgressBar1.Value = 100
             ' ProgressBar2.Maximum must be at least 1050 or this assignment throws.
             ProgressBar2.Value = 1050
@@ -138,14 +132,15 @@ Partial Public Class Form1
                         SerSpd.SelectedIndex = 6
                         NvWrite()
 
-                        ' Returns without running the block at AAA, so buttons, State and Timer1
-                        ' are left as set before NvWrite.
+                        ' Returns without running the block at ShowNext, so buttons, State and
+                        ' Timer1 are left as set before NvWrite.
                         Exit Sub
                     End If
                     Threading.Thread.Sleep(1000)
                     n = n + 1
 
-                    ' After 10 unanswered polls this falls through to AAA like the other outcomes.
+                    ' After 10 unanswered polls this falls through to ShowNext like the other
+                    ' outcomes.
                     If n >= 10 Then
 
                         MessageLabel.ForeColor = Color.Red
@@ -175,7 +170,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            TextBox1.SelectedText = RV & vbCrLf
+            TextBox1.SelectedText = result & vbCrLf
             MessageLabel.Font = New Font("Arial", 18)
             MessageLabel.ForeColor = Color.Red
             MessageLabel.Text = "Update failed"
@@ -189,7 +184,7 @@ Partial Public Class Form1
 
 ' Reached on worker error, failed output, poll timeout and the firmware-only path; only the
 ' NvWrite path skips it.
-AAA:
+ShowNext:
         mainButton.Font = New Font("Arial", 30)
         mainButton.Text = "NEXT"
         State = "Next"
@@ -218,17 +213,16 @@ AAA:
 
     Public Sub ReadReceivedData()
 
-        Dim EventDeli = New AddDataDelegate(AddressOf AddData)
+        Dim addDataCall = New AddDataDelegate(AddressOf AddData)
 
         Dim BuffLen As Integer = F2.SerialPort1.BytesToRead()
         ' When BytesToRead is 0, BuffLen - 1 is -1 and this makes an empty array.
         Dim InByte() As Byte = New Byte(BuffLen - 1) {}
-        Dim retID As Integer
 
         F2.SerialPort1.ReadTimeout = 1000
         ' Mono's Read waits for data even when asked for none, so it runs only when some arrived.
-        If BuffLen > 0 Then retID = F2.SerialPort1.Read(InByte, 0, BuffLen)
-        Invoke(EventDeli, New Object() {InByte})
+        If BuffLen > 0 Then F2.SerialPort1.Read(InByte, 0, BuffLen)
+        Invoke(addDataCall, New Object() {InByte})
 
     End Sub
 

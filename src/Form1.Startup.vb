@@ -97,7 +97,7 @@ Partial Public Class Form1
         nvAddr(0) = ""
         rcvLeng(0) = ""
 
-        ' The address and length pairs are hex and sit back to back: oTher covers A0000000 plus
+        ' The address and length pairs are hex and sit back to back: nvOther covers A0000000 plus
         ' 0x10, ending at nvVER (A0000010). nvVER plus 4 ends at nvID (A0000014), nvID plus 5 ends
         ' at nvADJ (A0000019), and nvADJ plus 0x19 (25) ends at nvREG (A0000032). Changing one
         ' length moves the neighbouring boundary.
@@ -113,8 +113,8 @@ Partial Public Class Form1
         nvAddr(nvID) = "A0000014"
         rcvLeng(nvID) = "05"
 
-        nvAddr(oTher) = "A0000000"
-        rcvLeng(oTher) = "10"
+        nvAddr(nvOther) = "A0000000"
+        rcvLeng(nvOther) = "10"
 
         ' This is the compact operator layout. Myset later applies the final size depending on
         ' ENG.

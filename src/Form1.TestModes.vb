@@ -539,12 +539,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Polls on the UI thread by calling the receive routine directly. debugA counts ticks and
-    ''' picks the marker layout.
+    ''' Polls on the UI thread by calling the receive routine directly. markerTick counts ticks
+    ''' and picks the marker layout.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        debugA += 1
+        markerTick += 1
 
         Call ReadReceivedData()
 
@@ -558,7 +558,7 @@ Partial Public Class Form1
             ' by one space on odd ticks.
             If rcvData1(0) = 2 Then
 
-            ElseIf debugA Mod 2 = 0 Then
+            ElseIf markerTick Mod 2 = 0 Then
 
                 TextBox1.SelectedText = "--" & rcvData1(0) & vbCrLf
                 TextBox1.Refresh()
@@ -571,9 +571,9 @@ Partial Public Class Form1
 
         Catch ex As Exception
 
-            ' Example: debugA Mod 10 for 0 to 9 gives indents of 0,1,2,3,4,5,4,3,2,1 spaces, so
-            ' the marker sweeps right and back while nothing is received.
-            Select Case debugA Mod 10
+            ' Example: markerTick Mod 10 for 0 to 9 gives indents of 0,1,2,3,4,5,4,3,2,1 spaces,
+            ' so the marker sweeps right and back while nothing is received.
+            Select Case markerTick Mod 10
 
                 Case 0
                     TextBox1.SelectedText = "--" & vbCrLf

@@ -88,7 +88,7 @@ Partial Public Class Form1
         If d Is Nothing OrElse d.Length <> 4 + leng OrElse BitConverter.ToString(d, 0, 4).Replace("-", "") <> nvAddr(index) Then Return False
         Dim off As Integer = Convert.ToInt64(nvAddr(index), 16) - &HA0000000L
         Dim rd() As Byte = d.Skip(4).ToArray
-        If index = oTher Then
+        If index = nvOther Then
             rdNvData.SelectedText = BitConverter.ToString(rd).Replace("-", " ")
             If off <= &H28 And &H28 < off + leng Then USEU.Text = BitConverter.ToString(rd, &H28 - off, 1)
             Return True

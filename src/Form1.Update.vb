@@ -59,7 +59,7 @@ Partial Public Class Form1
                 Count02A = 0
                 Count02R = 0
                 Count02T = 0
-                debugA = 0
+                markerTick = 0
                 ProgressBar1.Value = 0
                 Timer2.Enabled = True
                 mainButton.Enabled = True
@@ -90,7 +90,7 @@ Partial Public Class Form1
         FwSend()
     End Sub
     Private Sub FwSend()
-        ' RunWorkerAsync throws if the worker is still running. A is also the same array the
+        ' RunWorkerAsync throws if the worker is still running. flashArgs is also the same array the
         ' running worker was given, so refilling it now could change its arguments.
         If (BackgroundWorker1.IsBusy) Then Exit Sub
         FwSendButton.Enabled = False
@@ -100,20 +100,20 @@ Partial Public Class Form1
         MessageLabel.Text = "Updating firmware..."
         ProgressBar1.Value = 0
         Me.Refresh()
-        A(Fdir) = orgFolder
-        A(FLexe) = "FL7_119.exe"
-        A(FwFile) = Trim(FwFileName.Text)
-        A(SerComSel) = (SerCom.SelectedIndex)
-        A(XtalText) = Trim(Xtal.Text)
-        A(TargetSel) = (Target.SelectedIndex)
-        A(BaudrateText) = Trim(Baudrate.Text)
-        A(UpdateSect) = (UpdateSector.SelectedIndex)
-        A(NVSTATText) = Trim(NVSTAT.Text)
-        A(NVBNUMText) = Trim(NVBNUM.Text)
-        A(NV2_STATText) = Trim(NV2_STAT.Text)
-        A(NV2_BNUMText) = Trim(NV2_BNUM.Text)
-        A(DebugLogText) = Trim(DebugLog.Text)
-        A(FL7OpText) = Trim(FL7Op.Text)
+        flashArgs(Fdir) = orgFolder
+        flashArgs(FLexe) = "FL7_119.exe"
+        flashArgs(FwFile) = Trim(FwFileName.Text)
+        flashArgs(SerComSel) = SerCom.SelectedIndex
+        flashArgs(XtalText) = Trim(Xtal.Text)
+        flashArgs(TargetSel) = Target.SelectedIndex
+        flashArgs(BaudrateText) = Trim(Baudrate.Text)
+        flashArgs(UpdateSect) = UpdateSector.SelectedIndex
+        flashArgs(NVSTATText) = Trim(NVSTAT.Text)
+        flashArgs(NVBNUMText) = Trim(NVBNUM.Text)
+        flashArgs(NV2_STATText) = Trim(NV2_STAT.Text)
+        flashArgs(NV2_BNUMText) = Trim(NV2_BNUM.Text)
+        flashArgs(DebugLogText) = Trim(DebugLog.Text)
+        flashArgs(FL7OpText) = Trim(FL7Op.Text)
         ProgressTimer.Enabled = True
         ' Release the COM port before the flash utility, given the same port through /C=, tries to
         ' open it. A serial port can be open in only one process at a time.
@@ -124,10 +124,10 @@ Partial Public Class Form1
 
         ' Echo the utility command line to the log box. The /C= value is the port list index, not
         ' a port name.
-        TextBox1.SelectedText = A(FLexe) & " /I=" & A(FwFile) & " /C=" & A(SerComSel) & " " & A(XtalText) & " /T=" & A(TargetSel) & " /B=" & A(BaudrateText) & " /US=" & A(UpdateSect) & " " & A(NVSTATText) & " " & A(NVBNUMText) & " " & A(NV2_STATText) & " " & A(NV2_BNUMText) & " " & A(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & A(FL7OpText) & vbCrLf
+        TextBox1.SelectedText = flashArgs(FLexe) & " /I=" & flashArgs(FwFile) & " /C=" & flashArgs(SerComSel) & " " & flashArgs(XtalText) & " /T=" & flashArgs(TargetSel) & " /B=" & flashArgs(BaudrateText) & " /US=" & flashArgs(UpdateSect) & " " & flashArgs(NVSTATText) & " " & flashArgs(NVBNUMText) & " " & flashArgs(NV2_STATText) & " " & flashArgs(NV2_BNUMText) & " " & flashArgs(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & flashArgs(FL7OpText) & vbCrLf
         FlWriteMode = True
 
-        BackgroundWorker1.RunWorkerAsync(A)
+        BackgroundWorker1.RunWorkerAsync(flashArgs)
 
 
     End Sub
@@ -153,32 +153,32 @@ Partial Public Class Form1
         ProgressBar1.Value = 0
         Me.Refresh()
 
-        A(Fdir) = orgFolder
-        A(FLexe) = "FL7_119.exe"
+        flashArgs(Fdir) = orgFolder
+        flashArgs(FLexe) = "FL7_119.exe"
         ' For a read, the file argument is "dump name,start address,end address", wrapped in
         ' /READ=(...) below.
-        A(FwFile) = Trim(DumpName.Text) + "," + Trim(StaAdr.Text) + "," + Trim(EndAdr.Text)
-        A(SerComSel) = (SerCom.SelectedIndex)
-        A(XtalText) = Trim(Xtal.Text)
-        A(TargetSel) = (Target.SelectedIndex)
-        A(BaudrateText) = Trim(Baudrate.Text)
-        A(UpdateSect) = (UpdateSector.SelectedIndex)
-        A(NVSTATText) = Trim(NVSTAT.Text)
-        A(NVBNUMText) = Trim(NVBNUM.Text)
-        A(NV2_STATText) = Trim(NV2_STAT.Text)
-        A(NV2_BNUMText) = Trim(NV2_BNUM.Text)
-        A(DebugLogText) = Trim(DebugLog.Text)
-        A(FL7OpText) = Trim(FL7Op.Text)
+        flashArgs(FwFile) = Trim(DumpName.Text) + "," + Trim(StaAdr.Text) + "," + Trim(EndAdr.Text)
+        flashArgs(SerComSel) = SerCom.SelectedIndex
+        flashArgs(XtalText) = Trim(Xtal.Text)
+        flashArgs(TargetSel) = Target.SelectedIndex
+        flashArgs(BaudrateText) = Trim(Baudrate.Text)
+        flashArgs(UpdateSect) = UpdateSector.SelectedIndex
+        flashArgs(NVSTATText) = Trim(NVSTAT.Text)
+        flashArgs(NVBNUMText) = Trim(NVBNUM.Text)
+        flashArgs(NV2_STATText) = Trim(NV2_STAT.Text)
+        flashArgs(NV2_BNUMText) = Trim(NV2_BNUM.Text)
+        flashArgs(DebugLogText) = Trim(DebugLog.Text)
+        flashArgs(FL7OpText) = Trim(FL7Op.Text)
         ProgressTimer.Enabled = True
         F2.dtrOff()
         F2.rtsOff()
         Threading.Thread.Sleep(50)
         SerPrtClose()
 
-        TextBox1.SelectedText = A(FLexe) & " /READ=(" & A(FwFile) & ")" & " /C=" & A(SerComSel) & " " & A(XtalText) & " /T=" & A(TargetSel) & " /B=" & A(BaudrateText) & " /US=" & A(UpdateSect) & " " & A(NVSTATText) & " " & A(NVBNUMText) & " " & A(NV2_STATText) & " " & A(NV2_BNUMText) & " " & A(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & A(FL7OpText) & vbCrLf
+        TextBox1.SelectedText = flashArgs(FLexe) & " /READ=(" & flashArgs(FwFile) & ")" & " /C=" & flashArgs(SerComSel) & " " & flashArgs(XtalText) & " /T=" & flashArgs(TargetSel) & " /B=" & flashArgs(BaudrateText) & " /US=" & flashArgs(UpdateSect) & " " & flashArgs(NVSTATText) & " " & flashArgs(NVBNUMText) & " " & flashArgs(NV2_STATText) & " " & flashArgs(NV2_BNUMText) & " " & flashArgs(DebugLogText) & " /P=wr32(FF4840, 30b)" & " /P=wr32(FF4842, 10c)" & " " & flashArgs(FL7OpText) & vbCrLf
         FlWriteMode = False
 
-        BackgroundWorker1.RunWorkerAsync(A)
+        BackgroundWorker1.RunWorkerAsync(flashArgs)
 
 
     End Sub
@@ -256,7 +256,7 @@ Partial Public Class Form1
         DialComRead()
         DialComwrite()
 
-        Dim jk As Double
+        Dim row As Double
         TextBox1.SelectedText = "NV DATA READ   Baudrate 115200" + vbCrLf
         rdNvData.SelectedText = vbCrLf
         rdNvData.SelectedText = "           00 01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F"
@@ -266,19 +266,19 @@ Partial Public Class Form1
         ' One row of 16 bytes per pass, and the upper bound is inclusive. Example: TextBox2 = "1F"
         ' reads 32 rows, offsets 0000 to 01F0. Only the low four hex digits of the offset are
         ' kept, so offsets from 10000 wrap to 0000.
-        For jk = 0 To Val("&H" + TextBox2.Text)
+        For row = 0 To Val("&H" + TextBox2.Text)
             rdNvData.SelectedText = vbCrLf
-            rdNvData.SelectedText = "A000" + Microsoft.VisualBasic.Right("000" + Hex(jk * 16), 4) + " : "
+            rdNvData.SelectedText = "A000" + Microsoft.VisualBasic.Right("000" + Hex(row * 16), 4) + " : "
 
-            nvAddr(oTher) = "A000" + Microsoft.VisualBasic.Right("000" + Hex(jk * 16), 4)
-            If commSend(oTher) Then
+            nvAddr(nvOther) = "A000" + Microsoft.VisualBasic.Right("000" + Hex(row * 16), 4)
+            If commSend(nvOther) Then
                 TextBox1.SelectedText = "PASS  --- Other" + vbCrLf
                 TextBox1.SelectedText = vbCrLf
             Else
                 TextBox1.SelectedText = "NG  *** Other  " + vbCrLf
                 Exit Sub
             End If
-        Next jk
+        Next row
 
     End Sub
     Private Sub NvWrite()
@@ -332,14 +332,14 @@ Partial Public Class Form1
         If ProgressBar1.Value <= ProgressBar1.Maximum - 3 Then ProgressBar1.Value += 3
         ProgressBar1.Refresh()
 
-        Dim z As Object = NewNV.Length
+        Dim nvLength As Integer = NewNV.Length
         ' NewNV is a byte array containing the new NV
         NewNVfile.Read(NewNV, 0, NewNV.Length)
         NewNVfile.Close()
 
 
         '*1234 to prevent error
-        ReDim orgData(z - 1, 1)
+        ReDim orgData(nvLength - 1, 1)
         ''*99999
         MessageLabel.Font = New System.Drawing.Font("Arial", 15)
         MessageLabel.Text = "Updating parameters..."
@@ -406,30 +406,23 @@ Partial Public Class Form1
         MessageLabel.Text = "Updating parameters..."
         MessageLabel.Refresh()
         Dim nvSendData(31) As Byte
-        Dim f0 As Object = "A0"
-        Dim k As Object = 0
-        Dim n2 As Integer
-        Dim nvs As Object
+        Dim block As Integer = 0
         ResendCount = 0
         Do
-            nvs = ""
-            ' The block address is "A0" plus six hex digits of the byte offset. Example: k = 3
+            ' The block address is "A0" plus six hex digits of the byte offset. Example: block = 3
             ' gives offset 96, so "A0000060".
-            Dim f00 As String = f0 & Microsoft.VisualBasic.Right("00000" + Hex(k * 32), 6)
+            Dim blockAddress As String = "A0" & Microsoft.VisualBasic.Right("00000" + Hex(block * 32), 6)
 
-            Array.Copy(NewNV, k * 32, nvSendData, 0, 32)
-            For n2 = 0 To 31
-                nvs = nvs & " " & Microsoft.VisualBasic.Right("0" + Hex((nvSendData(n2))), 2)
-            Next
-            If nvSend(f00, nvSendData) Then
+            Array.Copy(NewNV, block * 32, nvSendData, 0, 32)
+            If nvSend(blockAddress, nvSendData) Then
                 '*Progress bar
-                k = k + 1
+                block = block + 1
                 ResendCount = 0
-                ProgressBar1.Value = Int(((k * 32 * 100) / z))
+                ProgressBar1.Value = Int(((block * 32 * 100) / nvLength))
                 ' The parameter phase fills ProgressBar2 from 1050 to 2050. Example: with a
-                ' 4096-byte file, k = 64 means 2048 bytes sent, giving 50 on ProgressBar1 and 1550
-                ' here.
-                ProgressBar2.Value = Int(((k * 32 * 100) / z)) * 10 + 1050
+                ' 4096-byte file, block = 64 means 2048 bytes sent, giving 50 on ProgressBar1 and
+                ' 1550 here.
+                ProgressBar2.Value = Int(((block * 32 * 100) / nvLength)) * 10 + 1050
                 ProgressBar1.Refresh()
                 ProgressBar2.Refresh()
             Else
@@ -444,7 +437,7 @@ Partial Public Class Form1
                     ResendCount = ResendCount + 1
                 End If
             End If
-        Loop While k * 32 < z
+        Loop While block * 32 < nvLength
         MessageLabel.Font = New System.Drawing.Font("Arial", 18)
         MessageLabel.ForeColor = System.Drawing.Color.FromKnownColor(KnownColor.WindowText)
         MessageLabel.Text = "Update complete"

@@ -162,7 +162,7 @@ Partial Public Class Form1
     ''' </summary>
     Dim ENG, PORTWrite, FwOnlySet As Boolean
     Dim FwFileSet, NvFileSet As String
-    Dim debugA As Integer
+    Dim markerTick As Integer
     Public Over16 As Integer
     Dim FlWriteMode As Boolean
 
@@ -172,12 +172,12 @@ Partial Public Class Form1
     ''' through 13, one for each index field from Fdir to FL7OpText below. Adding a setting means
     ''' raising this bound as well.
     ''' </summary>
-    Dim A(13)
+    Dim flashArgs(13)
 
     ''' <summary>
     ''' A class-level Dim without As gives an Object field, not a constant, so these indices can be
     ''' reassigned at run time. Each must stay distinct and within 0 to 13, or it overwrites another
-    ''' setting or falls outside A.
+    ''' setting or falls outside flashArgs.
     ''' </summary>
     Dim Fdir = 0
     Dim FLexe = 1
@@ -203,7 +203,7 @@ Partial Public Class Form1
     ''' These are Object fields as well, and each value picks the same slot in both nvAddr and
     ''' rcvLeng.
     ''' </summary>
-    Dim nvVER = 1, nvADJ = 2, nvREG = 3, nvID = 4, oTher = 5
+    Dim nvVER = 1, nvADJ = 2, nvREG = 3, nvID = 4, nvOther = 5
     Dim rdDayTime As String
     Dim NewNV As Byte()
     ''' <summary>

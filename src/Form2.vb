@@ -20,10 +20,10 @@ Public Class Form2
     Private defPort1 As Boolean
     Private defPort2 As Boolean
 
-    Public Sub New(ByVal fomForm1 As Form1)                                  ''# Form1から呼ばれるので、FormのNewを再定義
+    Public Sub New(ByVal mainForm As Form1)                                  ''# Form1から呼ばれるので、FormのNewを再定義
         InitializeComponent()                                                ''# Formを作成
         '' ''# フィールドの初期化を追加する場合、この下に記述する
-        F1 = fomForm1                                                        ''# Form1の識別。
+        F1 = mainForm                                                        ''# Form1の識別。
     End Sub
 
     Public Sub DataSend1()

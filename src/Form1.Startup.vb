@@ -1,8 +1,6 @@
 Imports System.IO
 Imports System.IO.Ports
 Imports System.Threading
-Imports Microsoft.SqlServer.Server
-Imports System.Drawing.Drawing2D
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -282,16 +280,16 @@ Partial Public Class Form1
 
             FwFileName.Enabled = True
             NvFileName.Enabled = True
-            HsRadio.Checked = (My.Settings.PortWrite)
-            FwOnlyCheck.Checked = (My.Settings.FwOnly)
-            AutoDetCheck.Checked = (My.Settings.AutoDet)
-            IdTextBox.Text = (My.Settings.startIPUI)
+            HsRadio.Checked = My.Settings.PortWrite
+            FwOnlyCheck.Checked = My.Settings.FwOnly
+            AutoDetCheck.Checked = My.Settings.AutoDet
+            IdTextBox.Text = My.Settings.startIPUI
 
             fwCombo_PullDown()
             ' A saved index outside the list makes SelectedIndex throw, so it falls back to 0. If
             ' the list is empty, 0 throws as well and the selection is left unchanged.
             Try
-                fwCombo.SelectedIndex = (My.Settings.FwIndex)
+                fwCombo.SelectedIndex = My.Settings.FwIndex
             Catch ex As Exception
                 Try
                     fwCombo.SelectedIndex = 0
@@ -301,7 +299,7 @@ Partial Public Class Form1
             End Try
             nvCombo_PullDown()
             Try
-                nvCombo.SelectedIndex = (My.Settings.NvIndex)
+                nvCombo.SelectedIndex = My.Settings.NvIndex
             Catch ex As Exception
                 Try
                     nvCombo.SelectedIndex = 0
@@ -313,16 +311,16 @@ Partial Public Class Form1
         Else
             ' PORTWrite chooses between handset mode (with its own title and the FwOnly choice)
             ' and repeater mode.
-            If (PORTWrite) Then
-                Me.Text = (My.Settings.TitlP)
+            If PORTWrite Then
+                Me.Text = My.Settings.TitlP
                 HsRadio.Checked = True
-                If (FwOnlySet) Then
+                If FwOnlySet Then
                     FwOnlyCheck.Checked = True
                 Else
                     FwOnlyCheck.Checked = False
                 End If
             Else
-                Me.Text = (My.Settings.TitlR)
+                Me.Text = My.Settings.TitlR
                 RptRadio.Checked = True
 
             End If

@@ -33,22 +33,21 @@ Public Class Form2
         sp.DiscardOutBuffer()
         ' ストリームにデータを出力する
         Dim b(12) As Byte
-        ' Visual Basic converts each hex string to a byte, so "&hAA" becomes 170. All 13 bytes,
-        ' indices 0 to 12, go out as one fixed frame.
-        b(0) = "&hAA"                   'ヘッダー1
-        b(1) = "&h55"                   'ヘッダー2
-        b(2) = "&h11"                   '容量
-        b(3) = "&h08"                   'コマンド1
-        b(4) = "&h14"                   'コマンド2
-        b(5) = "&h06"                   '長さ
-        b(6) = "&h2A"                   '
-        b(7) = "&h39"                   'キー１
-        b(8) = "&h39"                   'キー２
-        b(9) = "&h39"                   'キー３
-        b(10) = "&h39"                  'キー４
-        b(11) = "&h0A"                  '
-        b(12) = "&h32"                  'チェックサム
-        SerialPort1.Write(b, 0, 13)
+        ' All 13 bytes, indices 0 to 12, go out as one fixed frame.
+        b(0) = &HAA                     'ヘッダー1
+        b(1) = &H55                     'ヘッダー2
+        b(2) = &H11                     '容量
+        b(3) = &H08                     'コマンド1
+        b(4) = &H14                     'コマンド2
+        b(5) = &H06                     '長さ
+        b(6) = &H2A                     '
+        b(7) = &H39                     'キー１
+        b(8) = &H39                     'キー２
+        b(9) = &H39                     'キー３
+        b(10) = &H39                    'キー４
+        b(11) = &H0A                    '
+        b(12) = &H32                    'チェックサム
+        SerialPort1.Write(b, 0, b.Length)
         Timer2.Enabled = True
     End Sub
     Public Sub pInit()
@@ -199,7 +198,7 @@ Public Class Form2
     ''' <param name="GetSili">Silicon  = 1:YES / SILON = 0:NO</param>
     ''' <remarks></remarks>
     Private Sub ComNameSplt(ByVal Getdat As String, ByRef GetNo As Integer, ByRef GetName As String, ByRef GetSili As Integer)
-        Dim CheckData As String
+        Dim CheckData As Integer
         ''# Silicon chk
         If Getdat.IndexOf("Silicon") >= 0 Then
             GetSili = 1
@@ -207,19 +206,19 @@ Public Class Form2
             GetSili = 0
         End If
         ''# COM Numver の取得と検査
-        CheckData = InStrRev(Getdat, ("(COM"), , vbTextCompare)
+        CheckData = InStrRev(Getdat, "(COM", , vbTextCompare)
         ' When the name starts with "(COM" there is no text before it, so GetName is left unset.
         If CheckData = 1 Then                                                ''# Com No. in GetData変数を取り出す
             ' All digits after the last "(COM" are joined, so "USB Serial Port (COM12)" gives 12.
             ' With no "(COM", InStrRev returns 0 and GetNo and GetName keep the caller's 0 and "".
-            GetNo = Val(New String((Mid(Getdat, CInt(CheckData))).Where(Function(c) c Like "[0-9]").ToArray))
+            GetNo = Val(New String(Mid(Getdat, CheckData).Where(Function(c) c Like "[0-9]").ToArray))
         ElseIf CheckData > 1 Then                                            ''# ") COM"の後ろにCom No. が有有場合
             ''# Com No. in GetData変数を取り出す
-            GetNo = Val(New String((Mid(Getdat, CInt(CheckData))).Where(Function(c) c Like "[0-9]").ToArray))
+            GetNo = Val(New String(Mid(Getdat, CheckData).Where(Function(c) c Like "[0-9]").ToArray))
             ''# ") COM"の前にGetName を取り出す
-            GetName = Trim(Strings.Left(Getdat, (CInt(CheckData - 1))))
+            GetName = Trim(Strings.Left(Getdat, CheckData - 1))
             ') 部分を除去する
-            GetName = Trim(GetName.TrimEnd(CChar("(")))
+            GetName = Trim(GetName.TrimEnd("("c))
         End If
     End Sub
     Public Sub PortCheck()
@@ -251,9 +250,9 @@ Public Class Form2
                 ' RTS is raised and then lowered, and CTS must follow both times, so only a cable
                 ' that feeds RTS back onto CTS sets column 3. CtsHolding is read straight after
                 ' each change with no wait.
-                If CBool(SerialPort1.CtsHolding) = True Then    'CTSがHighを確認
+                If SerialPort1.CtsHolding = True Then    'CTSがHighを確認
                     SerialPort1.RtsEnable = False           'RTSをLowに
-                    If CBool(SerialPort1.CtsHolding) = False Then    'CTSがLowを確認
+                    If SerialPort1.CtsHolding = False Then    'CTSがLowを確認
                         GetPort(Index - 1, 3) = True        ''# Port chk はすべて完了
                         If GetPort(Index - 1, 1) = True Then    'Sili = YES
                             LabelRef(Index).BackColor = Color.Aqua
@@ -326,7 +325,7 @@ Public Class Form2
             SerialPort1.PortName = Trim(F1.SerCom.Text)                       ' ポート名を取得
             ' Text that is not numeric throws here and is handled by the Catch.
             SerialPort1.BaudRate = Convert.ToInt32(CDec(F1.SerSpd.Text))      ' ボーレートを取得
-            SerialPort1.DataBits = Convert.ToInt32(CDec((F1.SerBit).Text))    ' データ長を取得
+            SerialPort1.DataBits = Convert.ToInt32(CDec(F1.SerBit.Text))    ' データ長を取得
             ' Parity and StopBits come from the list position, so item order must match the enum
             ' values. Stop bits "0" is StopBits.None, which the setter rejects, and the Catch
             ' below shows the error.

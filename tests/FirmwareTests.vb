@@ -2,7 +2,7 @@ Imports System.IO
 Imports QuattroWrite36
 
 ''' <summary>
-''' The firmware jobs, run through the command interpreter and flash utility stand-ins.
+''' The firmware write and read, run through the command interpreter and flash utility stand-ins.
 ''' </summary>
 Public Class FirmwareTests
 

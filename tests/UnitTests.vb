@@ -2,7 +2,7 @@ Imports System.IO
 Imports QuattroWrite36
 
 ''' <summary>
-''' The jobs that talk to the unit stand-in over the cable in the engineering layout.
+''' The commands that talk to the unit stand-in over the cable in the engineering layout.
 ''' </summary>
 Public Class UnitTests
 

@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' SelectedIndex values are positions in lists filled elsewhere, so reordering those items
     ''' changes what each preset means.
     ''' </summary>
-    Private Sub HsRadio_RptRadio_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RptRadio.CheckedChanged, HsRadio.CheckedChanged, BsRadio.CheckedChanged
+    Private Sub DeviceRadio_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RptRadio.CheckedChanged, HsRadio.CheckedChanged, BsRadio.CheckedChanged
 
         If HsRadio.Checked = True Then
 
@@ -450,7 +450,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Only base stations use the NV mode, so other device types keep the preset from
-    ''' HsRadio_RptRadio_CheckedChanged.
+    ''' DeviceRadio_CheckedChanged.
     ''' </summary>
     Private Sub NvKeep_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NvKeep.CheckedChanged
 
